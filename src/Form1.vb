@@ -33,7 +33,7 @@ Public Class Form1
 
     Dim aktuellerOrnder As String = ""
 
-    Dim videos() As String = {".mp4", ".mov", "mpg", "mpeg", "flv"}
+    Dim videos() As String = {".mp4", ".mov", ".mpg", ".mpeg", ".flv"}
 
     Private Sub btnQuelle_Click(sender As Object, e As EventArgs) Handles btnQuelle.Click
         ' Presetting SelectedPath opens the dialog at the current folder. On Cancel it stays
@@ -65,6 +65,8 @@ Public Class Form1
         Dim zielvideo = tbxZielVideo.Text
 
         dgvStatus.Rows.Clear()
+        ' A new worker, so that a Stop of an earlier run no longer stands as CancellationPending.
+        bgwZählen = New System.ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True, .WorkerSupportsCancellation = True}
 
         If Directory.Exists(quelle) Then
             If ziel <> "" Then
@@ -438,6 +440,7 @@ Public Class Form1
             btnStop.Enabled = Not status
             tbxQuelle.Enabled = status
             tbxZielBilder.Enabled = status
+            tbxZielVideo.Enabled = status
         End If
     End Sub
 
