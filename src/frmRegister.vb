@@ -48,7 +48,7 @@ Public Class frmRegister
 
     Private Sub frmRegister_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbxName.Text = sevLock_GetUserData(eUserData.UserName)
-        tbxStrasse.Text = sevLock_GetUserData(eUserData.UserAddress)
+        tbxStrasse.Text = sevLock_GetUserData(eUserData.UserAdress2)
         tbxPLZ.Text = sevLock_GetUserData(eUserData.UserPostalcode)
         tbxOrt.Text = sevLock_GetUserData(eUserData.UserCity)
         tbxEmail.Text = sevLock_GetUserData(eUserData.UserOtherInfo)
@@ -111,7 +111,7 @@ Public Class frmRegister
         body += "PLZ: " + tbxPLZ.Text.Trim + vbNewLine
         body += "Ort: " + tbxOrt.Text.Trim + vbNewLine
         body += "E-Mail: " + tbxEmail.Text.Trim + vbNewLine
-        smtp.Host = "server1.mailhost.example"
+        smtp.Host = My.Settings.SmtpServer
         smtp.Port = 465
         smtp.EnableSsl = True
         smtp.Credentials = New System.Net.NetworkCredential("software@mailhost.example", "<SMTP_PASSWORD>")
