@@ -109,6 +109,7 @@ Public Class Form1
             semKopieren.Start()
         Else
             MessageBox.Show("Der Quellordner ist nicht verfügbar", "Kein Ordner", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnEnable(True)
             Exit Sub
         End If
 

@@ -82,6 +82,7 @@ Public Class Form1Tests
             f.btnKopieren.PerformClick()
             m.WartenBis(Function() m.Enthält("Der Quellordner ist nicht verfügbar"))
             Assert.False(Directory.Exists(ziel))
+            Assert.True(f.tbxQuelle.Enabled AndAlso f.tbxZielBilder.Enabled AndAlso f.tbxZielVideo.Enabled)
         End Using
     End Sub
 

@@ -57,9 +57,10 @@ Public Class RegistrierungTests
         Using server = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Format("""{0}/mailserver.py"" ""{0}/localhost.pem"" ""{0}/localhost.key"" ""{1}""", stubs, postfach)) With {.UseShellExecute = False})
             Try
                 Dim ende = Now.AddSeconds(20)
-                While Not Erreichbar() AndAlso Now < ende
+                While Not Erreichbar() AndAlso Not server.HasExited AndAlso Now < ende
                     Threading.Thread.Sleep(100)
                 End While
+                Assert.True(Erreichbar(), "the mail stand-in did not start; it needs the certificate that the README makes")
                 Using m As New Meldungen, f As New Form1
                     f.Show()
                     ' Mono looks for the trusted certificate of the stand-in under the user's own folder.
@@ -87,7 +88,7 @@ Public Class RegistrierungTests
                     Assert.Equal({"Erika Muster", "Hauptstr. 1", "12345", "Musterstadt"}, gezeigt)
                 End Using
             Finally
-                server.Kill()
+                If Not server.HasExited Then server.Kill()
                 server.WaitForExit()
             End Try
         End Using
