@@ -119,7 +119,7 @@ Public Class Form1
         btnEnable(True)
 
         ' Both worker threads poll bgwZählen.CancellationPending. CancelAsync requires
-        ' WorkerSupportsCancellation, which the designer sets.
+        ' WorkerSupportsCancellation, which the designer and btnKopieren_Click set.
         bgwZählen.CancelAsync()
 
         tbxQuelle.Enabled = True

@@ -70,15 +70,17 @@ End Class
 
 Friend Module TestHilfe
 
-    ''' <summary>A JPEG holding only an Exif DateTimeOriginal (yyyy:MM:dd HH:mm:ss), or no Exif.</summary>
+    ''' <summary>A JPEG holding only an Exif FNumber and DateTimeOriginal (yyyy:MM:dd HH:mm:ss), or no Exif.</summary>
     Public Function Jpeg(Optional datum As String = Nothing) As Byte()
         Dim hex = "FFD8"
         If datum IsNot Nothing Then
-            ' APP1 with a TIFF header, IFD0 pointing to the Exif IFD, and there DateTimeOriginal.
-            hex &= "FFE10048457869660000" & "49492A0008000000" &
+            ' APP1 with a TIFF header, IFD0 pointing to the Exif IFD, and there FNumber (2.8) and
+            ' DateTimeOriginal, as a camera writes them.
+            hex &= "FFE1005C457869660000" & "49492A0008000000" &
                 "0100" & "6987040001000000" & "1A00000000000000" &
-                "0100" & "0390020014000000" & "2C00000000000000" &
-                String.Concat(Text.Encoding.ASCII.GetBytes(datum).Select(Function(b) b.ToString("X2"))) & "00"
+                "0200" & "9D820500010000004C000000" & "0390020014000000" & "3800000000000000" &
+                String.Concat(Text.Encoding.ASCII.GetBytes(datum).Select(Function(b) b.ToString("X2"))) & "00" &
+                "1C0000000A000000"
         End If
         hex &= "FFD9"
         Return Enumerable.Range(0, hex.Length \ 2).Select(Function(i) Convert.ToByte(hex.Substring(i * 2, 2), 16)).ToArray()
