@@ -1,10 +1,9 @@
 Imports System.Reflection
-Imports Bilder_Kopieren_Version_2
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Answers every message box with its first button (OK, Ja) and keeps its text; cancels the
+''' Answers every message box with its first button (OK, Ja) and keeps its text; confirms the
 ''' folder dialogs with OK; runs an action on a form of the given type once it is shown.
 ''' </summary>
 Friend Class Meldungen
