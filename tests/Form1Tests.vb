@@ -6,7 +6,7 @@ Public Class Form1Tests
     Private Sub Kopieren(m As Meldungen, f As Form1)
         Dim fertig = m.Texte.FindAll(Function(t) t = "Fertig").Count
         f.btnKopieren.PerformClick()
-        m.WartenBis(Function() m.Texte.FindAll(Function(t) t = "Fertig").Count > fertig AndAlso f.btnKopieren.Enabled AndAlso Not f.tmrZähler.Enabled, f.lblStatus.Text & f.dgvStatus.Rows.Count & f.btnKopieren.Enabled & f.tmrZähler.Enabled)
+        m.WartenBis(Function() m.Texte.FindAll(Function(t) t = "Fertig").Count > fertig AndAlso f.btnKopieren.Enabled AndAlso Not f.tmrZähler.Enabled)
     End Sub
 
     Private Function Zeilen(f As Form1) As List(Of String)

@@ -53,13 +53,13 @@ Friend Class Meldungen
     End Function
 
     ''' <summary>Lets the forms work until the condition holds, 30 seconds at most.</summary>
-    Public Sub WartenBis(bedingung As Func(Of Boolean), Optional stand As String = "")
+    Public Sub WartenBis(bedingung As Func(Of Boolean))
         Dim ende = Now.AddSeconds(30)
         While Not bedingung() AndAlso Now < ende
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         End While
-        Assert.True(bedingung(), "timed out; messages: " & String.Join(" | ", Texte) & " " & stand)
+        Assert.True(bedingung(), "timed out; messages: " & String.Join(" | ", Texte))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
