@@ -223,33 +223,33 @@ Public Class Form1
 
     ''' <summary>
     ''' Files each photo under Ziel\year\month with its capture date as the name. Every outcome
-    ''' except a silent copy failure adds one grid row.
+    ''' adds one grid row; a failed copy shows as "Fehler".
     ''' </summary>
     Private Sub KopierenBild(Bild As String, Ziel As String)
         Try
             Dim D As DateTime
             Try
-                Dim exr As New ExifReader(Bild)
-                Dim CameraTilt As Double
-                Dim tagModel As ExifTags = ExifTags.FNumber
-                exr.GetTagValue(tagModel, CameraTilt)
+                Using exr As New ExifReader(Bild)
+                    Dim CameraTilt As Double
+                    Dim tagModel As ExifTags = ExifTags.FNumber
+                    exr.GetTagValue(tagModel, CameraTilt)
 
-                If exr.GetTagValue(ExifTags.DateTimeOriginal, D) = False Then
-                    ' The fallback date is the earlier of creation and last write time, since a
-                    ' copied file gets a new creation time but keeps its last write time. Without
-                    ' the option, D stays at its default and the file is reported as undated.
-                    If cbxKeinDatum.Checked Then
-                        Dim dateiInfo = New FileInfo(Bild)
-                        Dim date1 = dateiInfo.CreationTime
-                        Dim date2 = dateiInfo.LastWriteTime
-                        If date1 < date2 Then
-                            D = date1
-                        Else
-                            D = date2
+                    If exr.GetTagValue(ExifTags.DateTimeOriginal, D) = False Then
+                        ' The fallback date is the earlier of creation and last write time, since a
+                        ' copied file gets a new creation time but keeps its last write time. Without
+                        ' the option, D stays at its default and the file is reported as undated.
+                        If cbxKeinDatum.Checked Then
+                            Dim dateiInfo = New FileInfo(Bild)
+                            Dim date1 = dateiInfo.CreationTime
+                            Dim date2 = dateiInfo.LastWriteTime
+                            If date1 < date2 Then
+                                D = date1
+                            Else
+                                D = date2
+                            End If
                         End If
                     End If
-                End If
-                exr.Dispose()
+                End Using
             Catch ex As Exception
                 ' The same fallback applies when the EXIF reader throws, e.g. on a file without
                 ' readable EXIF data.
@@ -297,6 +297,7 @@ Public Class Form1
                         Ergebnis.status = "OK"
                         bgwZählen.ReportProgress(0, Ergebnis)
                     Catch ex As Exception
+                        Throw
                     End Try
                 Else
                     ' With duplicates kept, the suffix counts up from _01 until a free name is
@@ -323,6 +324,7 @@ Public Class Form1
                             Ergebnis.status = "OK Doppelt"
                             bgwZählen.ReportProgress(0, Ergebnis)
                         Catch ex As Exception
+                            Throw
                         End Try
                     Else
                         Dim Ergebnis As New StructErgebnis
@@ -387,6 +389,7 @@ Public Class Form1
 
                     bgwZählen.ReportProgress(0, Ergebnis)
                 Catch ex As Exception
+                    Throw
                 End Try
             End If
             zähler.aktuell += 1
@@ -438,6 +441,7 @@ Public Class Form1
             btnKopieren.Enabled = status
             btnQuelle.Enabled = status
             btnZiel.Enabled = status
+            btnVideo.Enabled = status
             btnStop.Enabled = Not status
             tbxQuelle.Enabled = status
             tbxZielBilder.Enabled = status
