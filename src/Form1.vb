@@ -537,7 +537,7 @@ Public Class Form1
         My.Settings.Doppelt = cbxDoppelt.Checked
 
         Try
-            If bgwZählen.IsBusy Then bgwZählen.CancelAsync()
+            If zähler.aktiv Then bgwZählen.CancelAsync()
 
             tmrZähler.Stop()
         Catch ex As Exception
