@@ -31,7 +31,7 @@ Public Class Form1
 
     Dim zähler As New StructZählen
 
-    Dim aktuellerOrnder As String = ""
+    Dim aktuellerOrdner As String = ""
 
     Dim videos() As String = {".mp4", ".mov", ".mpg", ".mpeg", ".flv"}
 
@@ -98,7 +98,7 @@ Public Class Form1
             zähler.aktiv = True
             tmrZähler.Start()
 
-            aktuellerOrnder = quelle
+            aktuellerOrdner = quelle
 
             ' Counting and copying run in parallel, so gesamt can still grow while aktuell
             ' advances. The timer shows both as they stand at each tick.
@@ -128,7 +128,7 @@ Public Class Form1
     End Sub
 
     Private Sub AnzahlErmitteln()
-        DateienZählen(aktuellerOrnder)
+        DateienZählen(aktuellerOrdner)
     End Sub
 
     ''' <summary>
@@ -165,7 +165,7 @@ Public Class Form1
     End Sub
 
     Private Sub Kopieren()
-        KopierenOrdner(aktuellerOrnder)
+        KopierenOrdner(aktuellerOrdner)
         zähler.aktiv = False
         ' Any percentage other than 0 marks the end of the run. bgw_ProgressChanged then
         ' re-enables the buttons instead of adding a grid row.
