@@ -102,11 +102,11 @@ Public Class Form1
 
             ' Counting and copying run in parallel, so gesamt can still grow while aktuell
             ' advances. The timer shows both as they stand at each tick.
-            Dim semThread = New System.Threading.Thread(AddressOf AnzahlErmitteln)
-            semThread.Start()
+            Dim thrZählen = New System.Threading.Thread(AddressOf AnzahlErmitteln)
+            thrZählen.Start()
 
-            Dim semKopieren = New System.Threading.Thread(AddressOf Kopieren)
-            semKopieren.Start()
+            Dim thrKopieren = New System.Threading.Thread(AddressOf Kopieren)
+            thrKopieren.Start()
         Else
             MessageBox.Show("Der Quellordner ist nicht verfügbar", "Kein Ordner", MessageBoxButtons.OK, MessageBoxIcon.Error)
             btnEnable(True)
