@@ -230,9 +230,8 @@ Public Class Form1
             Dim D As DateTime
             Try
                 Using exr As New ExifReader(Bild)
-                    Dim CameraTilt As Double
-                    Dim tagModel As ExifTags = ExifTags.FNumber
-                    exr.GetTagValue(tagModel, CameraTilt)
+                    Dim Blende As Double
+                    exr.GetTagValue(ExifTags.FNumber, Blende)
 
                     If exr.GetTagValue(ExifTags.DateTimeOriginal, D) = False Then
                         ' The fallback date is the earlier of creation and last write time, since a
@@ -263,8 +262,6 @@ Public Class Form1
                         D = date2
                     End If
                 End If
-            Finally
-
             End Try
 
             ' D keeps its default of year 1 when neither EXIF nor the file-date fallback sets it.
