@@ -268,12 +268,12 @@ Public Class Form1
             ' This comparison sends such files to "Datum nicht erkannt" instead of creating a
             ' folder for year 1.
             If D > "01.01.1900" Then
-                Dim jahr = Ziel & "\" & D.Year & "\" & D.ToString("MM")
-                If Not Directory.Exists(jahr) Then Directory.CreateDirectory(jahr)
+                Dim monatsOrdner = Ziel & "\" & D.Year & "\" & D.ToString("MM")
+                If Not Directory.Exists(monatsOrdner) Then Directory.CreateDirectory(monatsOrdner)
                 ' Example: a shot taken on 4 July 2015 at 14:03:22 becomes
                 ' Ziel\2015\07\2015-07-04_14-03-22.jpg. Two shots in the same second map to the
                 ' same name.
-                Dim ziel2 = jahr & "\" & D.ToString("yyyy-MM-dd_HH-mm-ss") & ".jpg"
+                Dim ziel2 = monatsOrdner & "\" & D.ToString("yyyy-MM-dd_HH-mm-ss") & ".jpg"
 
                 If Not File.Exists(ziel2) Then
                     Try
@@ -355,9 +355,9 @@ Public Class Form1
     ''' <summary>
     ''' Videos are dated by file times only; no EXIF is read.
     ''' </summary>
-    Private Sub KopierenMp4(Bild As String, Ziel As String)
+    Private Sub KopierenMp4(Video As String, Ziel As String)
         Try
-            Dim dateiInfo = New FileInfo(Bild)
+            Dim dateiInfo = New FileInfo(Video)
             Dim date1 = dateiInfo.CreationTime
             Dim date2 = dateiInfo.LastWriteTime
             Dim D As Date
@@ -366,21 +366,21 @@ Public Class Form1
             Else
                 D = date2
             End If
-            Dim jahr = Ziel & "\" & D.Year & "\" & D.ToString("MM")
-            If Not Directory.Exists(jahr) Then Directory.CreateDirectory(jahr)
-            Dim ziel2 = jahr & "\" & D.ToString("yyyy-MM-dd_HH-mm-ss") & dateiInfo.Extension
+            Dim monatsOrdner = Ziel & "\" & D.Year & "\" & D.ToString("MM")
+            If Not Directory.Exists(monatsOrdner) Then Directory.CreateDirectory(monatsOrdner)
+            Dim ziel2 = monatsOrdner & "\" & D.ToString("yyyy-MM-dd_HH-mm-ss") & dateiInfo.Extension
             ' An existing target is skipped with no grid row, but it is still counted in aktuell.
             ' With the delete option the file is moved rather than copied.
             If Not File.Exists(ziel2) Then
                 Try
                     If cbxLöschen.Checked Then
-                        File.Move(Bild, ziel2)
+                        File.Move(Video, ziel2)
                     Else
-                        File.Copy(Bild, ziel2, False)
+                        File.Copy(Video, ziel2, False)
                     End If
 
                     Dim Ergebnis As New StructErgebnis
-                    Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
+                    Ergebnis.quelle = Video.Replace(tbxQuelle.Text, "")
                     Ergebnis.ziel = ziel2.Replace(tbxZielVideo.Text, "")
                     Ergebnis.status = "OK"
 
@@ -392,7 +392,7 @@ Public Class Form1
             zähler.aktuell += 1
         Catch ex As Exception
             Dim Ergebnis As New StructErgebnis
-            Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
+            Ergebnis.quelle = Video.Replace(tbxQuelle.Text, "")
             Ergebnis.ziel = ""
             Ergebnis.status = "Fehler"
             bgwZählen.ReportProgress(0, Ergebnis)
