@@ -43,7 +43,7 @@ Public Class Form1
         tbxQuelle.Text = fbdQuelle.SelectedPath
     End Sub
 
-    Private Sub btnZielVideo_Click(sender As Object, e As EventArgs) Handles btnVideo.Click
+    Private Sub btnVideo_Click(sender As Object, e As EventArgs) Handles btnVideo.Click
         fbdVideo.SelectedPath = tbxZielVideo.Text
         fbdVideo.ShowDialog()
         tbxZielVideo.Text = fbdVideo.SelectedPath
