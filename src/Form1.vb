@@ -276,26 +276,22 @@ Public Class Form1
                 Dim ziel2 = monatsOrdner & "\" & D.ToString("yyyy-MM-dd_HH-mm-ss") & ".jpg"
 
                 If Not File.Exists(ziel2) Then
-                    Try
-                        File.Copy(Bild, ziel2, False)
-                        ' A failed delete is ignored; the row still reads "OK" and the original
-                        ' stays.
-                        If cbxLöschen.Checked Then
-                            Try
-                                File.Delete(Bild)
-                            Catch ex As Exception
-                            End Try
-                        End If
-                        Dim Ergebnis As New StructErgebnis
-                        ' Paths are shown relative to the chosen folders. With source C:\Fotos,
-                        ' the file C:\Fotos\2019\a.jpg shows as \2019\a.jpg.
-                        Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
-                        Ergebnis.ziel = ziel2.Replace(tbxZielBilder.Text, "")
-                        Ergebnis.status = "OK"
-                        bgwZählen.ReportProgress(0, Ergebnis)
-                    Catch ex As Exception
-                        Throw
-                    End Try
+                    File.Copy(Bild, ziel2, False)
+                    ' A failed delete is ignored; the row still reads "OK" and the original
+                    ' stays.
+                    If cbxLöschen.Checked Then
+                        Try
+                            File.Delete(Bild)
+                        Catch ex As Exception
+                        End Try
+                    End If
+                    Dim Ergebnis As New StructErgebnis
+                    ' Paths are shown relative to the chosen folders. With source C:\Fotos,
+                    ' the file C:\Fotos\2019\a.jpg shows as \2019\a.jpg.
+                    Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
+                    Ergebnis.ziel = ziel2.Replace(tbxZielBilder.Text, "")
+                    Ergebnis.status = "OK"
+                    bgwZählen.ReportProgress(0, Ergebnis)
                 Else
                     ' With duplicates kept, the suffix counts up from _01 until a free name is
                     ' found, e.g. 2015-07-04_14-03-22_01.jpg, then _02.jpg.
@@ -307,22 +303,18 @@ Public Class Form1
                             copycount += 1
                             Ziel3 = ziel2.Replace(".jpg", "_" & copycount.ToString("D2") & ".jpg")
                         End While
-                        Try
-                            File.Copy(Bild, Ziel3, False)
-                            If cbxLöschen.Checked Then
-                                Try
-                                    File.Delete(Bild)
-                                Catch ex As Exception
-                                End Try
-                            End If
-                            Dim Ergebnis As New StructErgebnis
-                            Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
-                            Ergebnis.ziel = Ziel3.Replace(tbxZielBilder.Text, "")
-                            Ergebnis.status = "OK Doppelt"
-                            bgwZählen.ReportProgress(0, Ergebnis)
-                        Catch ex As Exception
-                            Throw
-                        End Try
+                        File.Copy(Bild, Ziel3, False)
+                        If cbxLöschen.Checked Then
+                            Try
+                                File.Delete(Bild)
+                            Catch ex As Exception
+                            End Try
+                        End If
+                        Dim Ergebnis As New StructErgebnis
+                        Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
+                        Ergebnis.ziel = Ziel3.Replace(tbxZielBilder.Text, "")
+                        Ergebnis.status = "OK Doppelt"
+                        bgwZählen.ReportProgress(0, Ergebnis)
                     Else
                         Dim Ergebnis As New StructErgebnis
                         Ergebnis.quelle = Bild.Replace(tbxQuelle.Text, "")
@@ -372,22 +364,18 @@ Public Class Form1
             ' An existing target is skipped with no grid row, but it is still counted in aktuell.
             ' With the delete option the file is moved rather than copied.
             If Not File.Exists(ziel2) Then
-                Try
-                    If cbxLöschen.Checked Then
-                        File.Move(Video, ziel2)
-                    Else
-                        File.Copy(Video, ziel2, False)
-                    End If
+                If cbxLöschen.Checked Then
+                    File.Move(Video, ziel2)
+                Else
+                    File.Copy(Video, ziel2, False)
+                End If
 
-                    Dim Ergebnis As New StructErgebnis
-                    Ergebnis.quelle = Video.Replace(tbxQuelle.Text, "")
-                    Ergebnis.ziel = ziel2.Replace(tbxZielVideo.Text, "")
-                    Ergebnis.status = "OK"
+                Dim Ergebnis As New StructErgebnis
+                Ergebnis.quelle = Video.Replace(tbxQuelle.Text, "")
+                Ergebnis.ziel = ziel2.Replace(tbxZielVideo.Text, "")
+                Ergebnis.status = "OK"
 
-                    bgwZählen.ReportProgress(0, Ergebnis)
-                Catch ex As Exception
-                    Throw
-                End Try
+                bgwZählen.ReportProgress(0, Ergebnis)
             End If
             zähler.aktuell += 1
         Catch ex As Exception
